@@ -6,6 +6,10 @@ Public Class Form1
         Dim i As Integer
         Dim pi As Double = 3.1415926535897
 
+        If Not (IsNumeric(modulo.Text) And IsNumeric(angolo.Text) And IsNumeric(Me.diametro.Text)) Then
+            MsgBox("Modulo, angolo e diametro devono essere numeri", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         p = angolo.Text
         r = (CDbl(Me.diametro.Text) / 2.0 + CDbl(modulo.Text))
         n = CDbl(Me.diametro.Text) / 2.0

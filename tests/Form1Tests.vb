@@ -52,6 +52,25 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CalcolaReportsAnInputThatIsNotANumber()
+        Using f As New Form1, timer As New Timer With {.Interval = 300}
+            Dim box As Form = Nothing
+            AddHandler timer.Tick,
+                Sub()
+                    box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(d) d IsNot f)
+                    If box Is Nothing Then Return
+                    timer.Stop()
+                    box.Close()
+                End Sub
+            f.Show()
+            f.Controls("modulo").Text = "abc"
+            timer.Start()
+            CType(f.Controls("calcola"), Button).PerformClick()
+            Assert.NotNull(box)
+        End Using
+    End Sub
+
     ' Clicks salva after a computation; a timer, started before the modal dialog opens, types
     ' the file name into Mono's save dialog and presses the given button. Returns dati.
     Private Shared Function Salva(file As String, press As String) As String
