@@ -1,6 +1,6 @@
 Public Class Form1
 
-    Private Sub salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calcola.Click
+    Private Sub calcola_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calcola.Click
         'dichiarazione delle variabili
         Dim r, p, n, passo, x, y, px, py As Double
         Dim i As Integer
@@ -46,7 +46,7 @@ Public Class Form1
         Next 'fine ciclo di calcolo
     End Sub
 
-    Private Sub salva_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salva.Click
+    Private Sub salva_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salva.Click
         Dim testo As String
         SaveFileDialog1.FileName = ""
 
