@@ -33,12 +33,9 @@ Public Class Form1
 
 
             y = passo * p
-            Dim y1 As Double = x * y
-            Dim yy1 As Double = x * Math.Sin(y)
-            Dim y2 As Double = x * Math.Cos(y)
             ' The involute starts at (0, x) on the base circle.
-            px = Math.Round(Val(yy1 - y1 * Math.Cos(y)), 4)
-            py = Math.Round(Val(y2 + y1 * Math.Sin(y)), 4)
+            px = Math.Round(x * Math.Sin(y) - x * y * Math.Cos(y), 4)
+            py = Math.Round(x * Math.Cos(y) + x * y * Math.Sin(y), 4)
 
             dati.Text = dati.Text & px & vbTab & py & vbCrLf
             passo = passo + 0.1
